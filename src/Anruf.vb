@@ -157,6 +157,11 @@ Public Class Anruf
         End If
     End Sub
 
+    Private Sub AnrufenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnrufenToolStripMenuItem.Click
+        ' Acts only while Button1 is enabled.
+        Button1.PerformClick()
+    End Sub
+
     Private Sub Anruf_LocationChanged(sender As Object, e As EventArgs) Handles MyBase.LocationChanged
         Einstellungen.Label20.Text = Me.Left
         Einstellungen.Label21.Text = Me.Top

@@ -113,6 +113,11 @@ Public Class QuickCall
         Me.Hide()
     End Sub
 
+    Private Sub AnrufenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnrufenToolStripMenuItem.Click
+        ' Acts only while Button1 is enabled.
+        Button1.PerformClick()
+    End Sub
+
     Private Sub QuickCall_LocationChanged(sender As System.Object, e As System.EventArgs) Handles Me.LocationChanged
         ' Every move, including each drag step, is copied into the settings labels.
         Einstellungen.Label18.Text = Me.Left
