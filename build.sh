@@ -19,5 +19,5 @@ if [ "${1:-}" = "--test" ]; then
   cd tests/CTIclient2.Tests/bin/Debug/net48
   # A window manager activates windows, as on a desktop: the hot key copies from the active one.
   xvfb-run -a -s "-screen 0 1280x800x24" sh -c 'openbox >/dev/null 2>&1 & sleep 1
-    mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" CTIclient2.Tests.dll -noappdomain'
+    mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" CTIclient2.Tests.exe -noappdomain'
 fi

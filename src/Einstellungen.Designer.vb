@@ -433,7 +433,7 @@ Partial Class Einstellungen
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(417, 505)
+        Me.ClientSize = New System.Drawing.Size(417, 530)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label23)
         Me.Controls.Add(Me.Label22)

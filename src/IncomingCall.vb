@@ -13,8 +13,6 @@ Public Class IncomingCall
         Label2.Top = Label1.Top
         Label2.Left = Me.Width - Label2.Width - 4
         Label2.Height = Label1.Height
-        Me.Left = SystemInformation.WorkingArea.Right - Me.Width
-        Me.Top = SystemInformation.WorkingArea.Bottom - Me.Height
     End Sub
 
     Private Sub OnMouseDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseDown
@@ -78,6 +76,9 @@ Public Class IncomingCall
             FensterZeigen.Interval = main.ShowWindowSeconds * 1000
             FensterZeigen.Enabled = True
         End If
+        ' Bottom right of the working area, placed anew each time like Info.
+        Me.Left = SystemInformation.WorkingArea.Right - Me.Width
+        Me.Top = SystemInformation.WorkingArea.Bottom - Me.Height
         Me.Opacity = main.MaxOpacity
         Me.Show()
     End Sub

@@ -138,7 +138,7 @@ Partial Class ReleaseNotes
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(292, 125)
+        Me.ClientSize = New System.Drawing.Size(292, 150)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.Label7)

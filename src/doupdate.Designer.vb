@@ -84,7 +84,7 @@ Partial Class doupdate
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(292, 105)
+        Me.ClientSize = New System.Drawing.Size(292, 125)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Label4)
