@@ -17,6 +17,7 @@ Friend Module Harness
     Private ReadOnly Auftraege As New BlockingCollection(Of Action)
     Private ReadOnly Empfangen As New BlockingCollection(Of String)
     Private UiThread As Thread
+    Private Ende As Boolean
     Private Verbunden As Boolean
     Private ServerWriter As StreamWriter
 
@@ -27,7 +28,7 @@ Friend Module Harness
     End Property
 
     Private Sub Schleife()
-        While True
+        While Not Ende
             Dim a As Action = Nothing
             If Auftraege.TryTake(a, 5) Then a() Else Application.DoEvents()
         End While
@@ -40,6 +41,12 @@ Friend Module Harness
                 UiThread = New Thread(AddressOf Schleife) With {.IsBackground = True}
                 UiThread.SetApartmentState(ApartmentState.STA)
                 UiThread.Start()
+                ' The UI thread leaves its loop before the runtime shuts down, which would
+                ' otherwise abort it inside Windows Forms and may hang the process.
+                AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                     Ende = True
+                                                                     UiThread.Join(2000)
+                                                                 End Sub
             End If
         End SyncLock
         Dim fehler As Exception = Nothing
@@ -68,6 +75,8 @@ Friend Module Harness
         m.ServerIpAddress = "127.0.0.1"
         m.ServerPort = CType(listener.LocalEndpoint, IPEndPoint).Port
         Dim handle = m.Handle
+        ' As main_Load does before it connects: each window is made and loaded once.
+        F.Funktionen.initfenster()
         Dim annehmen = listener.AcceptTcpClientAsync()
         Assert.True(m.startip())
         Dim stream = annehmen.Result.GetStream()
