@@ -29,7 +29,6 @@ Module Program
     Private ReadOnly Clients As New List(Of StreamWriter)
     Private ReadOnly OffeneAnrufe As New Dictionary(Of String, String())  ' call id -> history entry
     Private ReadOnly Sperre As New Object
-    Private Version As String = ""
     Private NaechsteAnrufId As Integer = 1000
     Private DataDir As String
 
@@ -71,7 +70,8 @@ Module Program
 
     ' users.txt: id|first|last|right|right...; devices.txt: id|device...; profiles.txt: id|profile...
     ' contacts.txt: id|number|name; history.txt: id|time|duration|status|number|direction|name;
-    ' version.txt: version|client URL|updater URL. The first device is the standard device.
+    ' The first device is the standard device. version.txt (version|client URL|updater URL) is read
+    ' on each GETCLIENTVERSION, so a run can change the offered version.
     Private Sub Laden()
         For Each f In Zeilen("users.txt")
             Benutzer(f(0)) = New User With {.Felder = f}
@@ -89,7 +89,6 @@ Module Program
         For Each f In Zeilen("history.txt")
             Benutzer(f(0)).Anrufe.Add(f.Skip(1).ToArray())
         Next
-        Version = String.Join("|", Zeilen("version.txt").First())
     End Sub
 
     ' The line encoding of Funktionen.crypt/decrypt: Base64 of a random IV and the AES-CBC cipher
@@ -184,7 +183,7 @@ Module Program
     Private Function Befehl(ByVal f As String()) As String
         Dim uid As String = If(f.Length > 1, f(1), "")
         Dim kopf As String = f(0) & "|" & uid
-        If f(0) = "GETCLIENTVERSION" Then Return "GETCLIENTVERSION|" & Version
+        If f(0) = "GETCLIENTVERSION" Then Return "GETCLIENTVERSION|" & String.Join("|", Zeilen("version.txt").First())
         If f(0) = "ENDCALL" Then
             If OffeneAnrufe.ContainsKey(uid) Then
                 Dim anruf As String() = OffeneAnrufe(uid)

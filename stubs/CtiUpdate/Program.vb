@@ -5,7 +5,8 @@ Imports System.IO
 
 Module Program
     Sub Main(ByVal args As String())
-        Dim ordner As String = AppDomain.CurrentDomain.BaseDirectory
+        ' The client starts it by a Windows path ("folder\CTIUPDATE.exe"), which Mono keeps as it is.
+        Dim ordner As String = Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\", "/"))
         File.AppendAllText(Path.Combine(ordner, "CtiUpdate.log"), Now.ToString("yyyy-MM-dd HH:mm:ss") & " updater started in " & ordner & Environment.NewLine)
     End Sub
 End Module
