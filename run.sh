@@ -7,7 +7,7 @@ cd "$(dirname "$0")"
 CTI_PORT=${CTI_PORT:-12345}
 HTTP_PORT=${HTTP_PORT:-8080}
 if [ "${1:-}" = "--try" ]; then
-  client="tests/CTIclient2.Tests/bin/Debug/net48/CTIclient2.Tests.exe $2 $CTI_PORT"
+  client="tests/CTIclient2.Tests/bin/Debug/net48/CTIclient2.Tests.exe $2 $CTI_PORT ${*:3}"
 else
   client="src/bin/Debug/net48/CTIclient2.exe /IP127.0.0.1 /PORT$CTI_PORT $*"
 fi

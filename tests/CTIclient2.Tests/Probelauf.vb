@@ -1,5 +1,5 @@
 ' Try runs: starts the client behind the key check, as the tests do, for a person to use it with the
-' stand-in server: CTIclient2.Tests.exe <user id> <port>. It does what main_Load does once the key
+' stand-in server: CTIclient2.Tests.exe <user id> <port> [/ALLCALLS] [/ALLEVENTS] [/LOGFILE]. It does what main_Load does once the key
 ' check has passed, and nothing else.
 Imports CTIclient2.My
 
@@ -10,6 +10,9 @@ Friend Module Probelauf
         m.MyUserID = CInt(args(0))
         m.ServerIpAddress = "127.0.0.1"
         m.ServerPort = args(1)
+        m.SeeAllCalls = args.Contains("/ALLCALLS")
+        m.SeeAllEvents = args.Contains("/ALLEVENTS")
+        m.LogFile = args.Contains("/LOGFILE")
         Dim handle = m.Handle
         MyProject.Forms.Funktionen.CTIClientOffline()
         MyProject.Forms.Funktionen.initfenster()
