@@ -78,6 +78,16 @@ Public Class DialTests
            End Sub)
     End Sub
 
+    ' The window manager activates the window, then its text is selected, as a user does it.
+    Private Sub Markieren(ByVal fenster As Form, ByVal tb As TextBox)
+        WarteBis(Function()
+                     fenster.Activate()
+                     Return Form.ActiveForm Is fenster
+                 End Function)
+        tb.Focus()
+        tb.SelectAll()
+    End Sub
+
     <Fact>
     Public Sub HotkeyDialsTheSelectedNumberOrOpensWahlhilfe()
         Ui(Sub()
@@ -86,12 +96,7 @@ Public Class DialTests
                Dim tb As New TextBox() With {.Text = "Tel. 0316 987654"}
                fenster.Controls.Add(tb)
                fenster.Show()
-               WarteBis(Function()
-                            fenster.Activate()
-                            Return Form.ActiveForm Is fenster
-                        End Function)
-               tb.Focus()
-               tb.SelectAll()
+               Markieren(fenster, tb)
                F.main.MyStandardDevice = "+43316123200"
                F.Einstellungen.RadioButton11.Checked = True
                Hotkey(2)
@@ -99,12 +104,7 @@ Public Class DialTests
                F.Anruf.Hide()
 
                F.Einstellungen.RadioButton9.Checked = True
-               WarteBis(Function()
-                            fenster.Activate()
-                            Return Form.ActiveForm Is fenster
-                        End Function)
-               tb.Focus()
-               tb.SelectAll()
+               Markieren(fenster, tb)
                Hotkey(2)
                Assert.True(F.QuickCall.Visible)
                Assert.Equal("+43316987654", F.QuickCall.TextBox1.Text)
@@ -197,8 +197,8 @@ Public Class DialTests
                k.Show()
                Cursor.Position = New Point(500, 300)
                Dim titel As Control = k.Controls("Label1")
-               GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(titel, {New MouseEventArgs(MouseButtons.Left, 1, 10, 5, 0)})
-               GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(titel, {New MouseEventArgs(MouseButtons.Left, 0, 10, 5, 0)})
+               Ausloesen(titel, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 5, 0))
+               Ausloesen(titel, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 10, 5, 0))
                Assert.Equal(New Point(490, 295), k.Location)
                Ausloesen(k.Controls("Label2"), "OnClick")
                Assert.False(k.Visible)

@@ -141,7 +141,7 @@ Friend Module Harness
     End Sub
 
     ''' <summary>Raises a control's event the way a user's action does, e.g. "OnDoubleClick".</summary>
-    Public Sub Ausloesen(ByVal c As Control, ByVal methode As String)
-        GetType(Control).GetMethod(methode, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    Public Sub Ausloesen(ByVal c As Control, ByVal methode As String, Optional ByVal e As EventArgs = Nothing)
+        GetType(Control).GetMethod(methode, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {If(e, EventArgs.Empty)})
     End Sub
 End Module
