@@ -12,6 +12,6 @@ else
   client="src/bin/Debug/net48/CTIclient2.exe /IP127.0.0.1 /PORT$CTI_PORT $*"
 fi
 export MONO_IOMAP=all http_proxy=http://127.0.0.1:$HTTP_PORT
-# openbox activates windows; tint2, where installed, holds the tray icon and its menu.
-exec xvfb-run -a -s "-screen 0 1280x800x24" sh -c "openbox >/dev/null 2>&1 & (tint2 >/dev/null 2>&1 &) ; (sleep 2; mono $client) &
+# No window manager, so every window shows as the program means it; trayer holds the tray icon.
+exec xvfb-run -a -s "-screen 0 1280x800x24" sh -c "trayer --edge bottom --align right --widthtype pixel --width 60 --height 24 >/dev/null 2>&1 & (sleep 2; mono $client) &
   exec mono stubs/CtiServer/bin/Debug/net48/CtiServer.exe $CTI_PORT $HTTP_PORT"

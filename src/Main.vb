@@ -482,9 +482,9 @@ Public Class main
                 streamr = New StreamReader(stream)
 
                 t.IsBackground = True
+                clientonline = True
                 t.Start()
                 startip = True
-                clientonline = True
                 If SeeAllEvents = True Then
                     Debug.Show()
                     Debug.ListBox1.Items.Add(Now.ToString("HH:mm:ss.fffffff") & " (STATUS) = Listenthread Started")
@@ -512,7 +512,9 @@ Public Class main
     Private Sub Listen()
         While clientonline = True
             Try
-                Me.Invoke(New DAddItem(AddressOf GotMessage), streamr.ReadLine)
+                Dim zeile As String = streamr.ReadLine
+                If zeile Is Nothing Then Throw New IOException("Verbindung vom Server beendet")
+                Me.Invoke(New DAddItem(AddressOf GotMessage), zeile)
 
             Catch
                 clientonline = False
@@ -589,6 +591,7 @@ Public Class main
                 streamr = New StreamReader(stream)
                 clientonline = True
                 Dim newt As New Thread(AddressOf Listen)
+                newt.IsBackground = True
                 newt.Start()
             Catch
             End Try

@@ -20,6 +20,7 @@ Friend Module Harness
     Private Ende As Boolean
     Private Verbunden As Boolean
     Private ServerWriter As StreamWriter
+    Private Lauscher As TcpListener
 
     Public ReadOnly Property F As MyProject.MyForms
         Get
@@ -68,17 +69,30 @@ Friend Module Harness
     Private Sub Verbinden()
         If Verbunden Then Return
         Verbunden = True
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
+        Lauscher = New TcpListener(IPAddress.Loopback, 0)
+        Lauscher.Start()
         Dim m = F.main
         m.MyUserID = Uid
         m.ServerIpAddress = "127.0.0.1"
-        m.ServerPort = CType(listener.LocalEndpoint, IPEndPoint).Port
+        m.ServerPort = CType(Lauscher.LocalEndpoint, IPEndPoint).Port
         Dim handle = m.Handle
         ' As main_Load does before it connects: each window is made and loaded once.
         F.Funktionen.initfenster()
-        Dim annehmen = listener.AcceptTcpClientAsync()
+        Dim annehmen = Lauscher.AcceptTcpClientAsync()
         Assert.True(m.startip())
+        VerbindungAnnehmen(annehmen)
+    End Sub
+
+    ''' <summary>Closes the server's side of the connection, as a server that goes away does, and takes
+    ''' the client's next connection, pumping messages until it comes.</summary>
+    Public Sub NeuVerbinden()
+        ServerWriter.Close()
+        Dim annehmen = Lauscher.AcceptTcpClientAsync()
+        WarteBis(Function() annehmen.IsCompleted)
+        VerbindungAnnehmen(annehmen)
+    End Sub
+
+    Private Sub VerbindungAnnehmen(ByVal annehmen As Tasks.Task(Of TcpClient))
         Dim stream = annehmen.Result.GetStream()
         ServerWriter = New StreamWriter(stream) With {.AutoFlush = True}
         Dim leser As New StreamReader(stream)

@@ -1,4 +1,4 @@
-' Jobs 2, 3, 14 and 17: connect and log in, the welcome, the event log and log file, the keep-alive.
+' Jobs 2, 3, 14 and 17: connect and log in, reconnect, the welcome, the event log and log file, the keep-alive.
 Imports System.IO
 
 Public Class SessionTests
@@ -17,6 +17,25 @@ Public Class SessionTests
                Assert.False(m.FireCommandsAtStartup.Enabled)
                Sende("LOGIN|4711|+OK")
                Assert.True(m.UserLoggedIn)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ServerClosingTheConnectionMakesTheClientConnectAnew()
+        Ui(Sub()
+               Dim m = F.main
+               Dim angemeldet As Boolean = m.UserLoggedIn
+               m.UserLoggedIn = True
+               m.CheckOnlineState.Interval = 50
+               m.CheckOnlineState.Enabled = True
+               Try
+                   NeuVerbinden()
+               Finally
+                   m.CheckOnlineState.Enabled = False
+                   m.UserLoggedIn = angemeldet
+               End Try
+               Sende()
+               Assert.True(m.clientonline)
            End Sub)
     End Sub
 
