@@ -74,7 +74,7 @@ Public Class Anruf
     Private Sub FensterRechtsDockenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterRechtsDockenToolStripMenuItem.Click
         Dim workingRectangle As Rectangle = SystemInformation.WorkingArea
         ' Example: a working area 1920 wide and a form 399 wide give Left = 1521.
-        Me.Left = workingRectangle.Right - workingRectangle.Left - Me.Width
+        Me.Left = workingRectangle.Right - Me.Width
 
 
     End Sub
@@ -83,7 +83,7 @@ Public Class Anruf
         Dim workingRectangle As Rectangle = SystemInformation.WorkingArea
         ' Example: a working area 1040 high and a form 120 high give Top = 919, one pixel above
         ' the edge.
-        Me.Top = workingRectangle.Bottom - workingRectangle.Top - Me.Height - 1
+        Me.Top = workingRectangle.Bottom - Me.Height - 1
     End Sub
 
     Private Sub FensterSchließenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterSchließenToolStripMenuItem.Click
@@ -95,7 +95,7 @@ Public Class Anruf
         Dim kontaktename As String = ""
         ' Zielummer in Kontakteliste suchen und dann Kontaktname und Nummer ausgeben.
         Try
-            For cli As Integer = 0 To KontakteHidden.ListView1.Items.Count
+            For cli As Integer = 0 To KontakteHidden.ListView1.Items.Count - 1
                 If KontakteHidden.ListView1.Items(cli).SubItems(1).Text = zunummer Then
                     kontaktename = KontakteHidden.ListView1.Items(cli).Text
                     Exit For
@@ -142,7 +142,7 @@ Public Class Anruf
 
     ''' <summary>
     ''' Label9 holds the call ID; "0" means no call, which disables the end button and stops the
-    ''' duration count from being started.
+    ''' duration count.
     ''' </summary>
     Private Sub Label9_TextChanged(sender As Object, e As EventArgs) Handles Label9.TextChanged
         If Label9.Text <> "0" Then
@@ -153,6 +153,7 @@ Public Class Anruf
             Gespraechsdauer.Interval = 1000
         Else
             Label10.Text = Now()
+            Gespraechsdauer.Enabled = False
             Button1.Enabled = False
         End If
     End Sub

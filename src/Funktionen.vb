@@ -336,7 +336,7 @@ Public Class Funktionen
             Dim webClient As New System.Net.WebClient
             lPath = downloadpfad1
             fname = lPath.Substring(lPath.LastIndexOf("/") + 1)
-            If Not File.Exists(sdownloadpfad + "\" + fname) Then
+            If Not File.Exists(sdownloadpfad + "\CTINEW.exe") Then
                 webClient.DownloadFile(lPath, sdownloadpfad + "\CTINEW.exe")
             End If
         Catch
@@ -353,7 +353,7 @@ Public Class Funktionen
             Dim webClient As New System.Net.WebClient
             lPath = downloadpfad2
             fname = lPath.Substring(lPath.LastIndexOf("/") + 1)
-            If Not File.Exists(sdownloadpfad + "\" + fname) Then
+            If Not File.Exists(sdownloadpfad + "\CTIUPDATE.exe") Then
                 webClient.DownloadFile(lPath, sdownloadpfad + "\CTIUPDATE.exe")
             End If
         Catch
@@ -479,12 +479,14 @@ Public Class Funktionen
 
         sdownloadpfad = Path.GetDirectoryName(Application.ExecutablePath)
 
-        filename = Format(Now.Year, "") & Format(Now.Month, "") & Format(Now.Day, "") & ".log"
-        FileOpen(1, filename, OpenMode.Append)
-
-        Print(1, Format(Now.Hour, "00") + ":" + Format(Now.Minute, "00") + ":" + Format(Now.Second, "00") & " " & eintrag & vbNewLine)
-
-        FileClose(1)
+        filename = sdownloadpfad + "\" + Format(Now.Year, "") & Format(Now.Month, "00") & Format(Now.Day, "00") & ".log"
+        filenbr = FreeFile()
+        FileOpen(filenbr, filename, OpenMode.Append)
+        Try
+            Print(filenbr, Format(Now.Hour, "00") + ":" + Format(Now.Minute, "00") + ":" + Format(Now.Second, "00") & " " & eintrag & vbNewLine)
+        Finally
+            FileClose(filenbr)
+        End Try
 
     End Sub
 

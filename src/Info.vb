@@ -20,6 +20,7 @@ Public Class Info
         Dim x As Integer
         ' Reset past the right edge so every call slides in again from outside the screen.
         Me.Left = SystemInformation.WorkingArea.Right + 5
+        Me.Opacity = main.MaxOpacity
         Label3.Text = message
 
         Button1.Visible = False
@@ -100,7 +101,7 @@ Public Class Info
     Private Sub CloseWindow()
         FensterAus.Enabled = False
         FensterZeigen.Enabled = False
-        FensterAus.Enabled = False
+        FensterEin.Enabled = False
         Me.Opacity = 0
         Me.Hide()
     End Sub
@@ -121,6 +122,8 @@ Public Class Info
 
     Public Sub DoNotHideWindowOnKlick()
         FensterZeigen.Enabled = False
+        FensterAus.Enabled = False
+        Me.Opacity = main.MaxOpacity
         ' Showing the button also stops the slide-in from starting the hide timer.
         Button1.Visible = True
     End Sub

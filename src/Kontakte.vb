@@ -60,12 +60,12 @@ Public Class Kontakte
 
     Private Sub FensterRechtsDockenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterRechtsDockenToolStripMenuItem.Click
         Dim workingRectangle As Rectangle = SystemInformation.WorkingArea
-        Me.Left = workingRectangle.Right - workingRectangle.Left - Me.Width
+        Me.Left = workingRectangle.Right - Me.Width
     End Sub
 
     Private Sub FensterUntenAusrichtenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterUntenAusrichtenToolStripMenuItem.Click
         Dim workingRectangle As Rectangle = SystemInformation.WorkingArea
-        Me.Top = workingRectangle.Bottom - workingRectangle.Top - Me.Height - 1
+        Me.Top = workingRectangle.Bottom - Me.Height - 1
     End Sub
 
     Private Sub FensterSchließenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterSchließenToolStripMenuItem.Click

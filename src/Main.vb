@@ -434,6 +434,7 @@ Public Class main
             Dim i As Integer = 0
             deviceresults = Split(decodeditem, "|")
             Einstellungen.ListBox1.Items.Clear()
+            QuickCall.ListBox1.Items.Clear()
             For i = 2 To UBound(deviceresults)
                 QuickCall.ListBox1.Items.Add(deviceresults(i))
                 Einstellungen.ListBox1.Items.Add(deviceresults(i))
@@ -551,6 +552,9 @@ Public Class main
 
     Private Sub CheckOnlineState_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOnlineState.Tick
         CheckOnlineState.Interval = 3000
+        If clientonline = False Then
+            UserLoggedIn = False
+        End If
         If UserLoggedIn = False Then
             FireCommandsAtStartup.Enabled = True
             clientonline = False
@@ -585,6 +589,7 @@ Public Class main
             End If
             Try
                 Dim newclient As New TcpClient
+                client = newclient
                 newclient.Connect(ServerIpAddress, ServerPort)
                 stream = newclient.GetStream()
                 streamw = New StreamWriter(stream)
@@ -593,6 +598,7 @@ Public Class main
                 Dim newt As New Thread(AddressOf Listen)
                 newt.IsBackground = True
                 newt.Start()
+                t = newt
             Catch
             End Try
         Else

@@ -133,16 +133,14 @@ Public Class Profile
 
     Private Sub FensterRechtsDockenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterRechtsDockenToolStripMenuItem.Click
         Dim rect As Rectangle = SystemInformation.WorkingArea
-        ' Uses the working area's width, so the result is right-aligned when measured from x = 0:
-        ' Right 1920, Left 0, Width 203 gives Left 1717.
-        Me.Left = rect.Right - rect.Left - Me.Width
+        ' Right 1920, Width 203 gives Left 1717.
+        Me.Left = rect.Right - Me.Width
     End Sub
 
     Private Sub FensterUntenAusrichtenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterUntenAusrichtenToolStripMenuItem.Click
         Dim rect As Rectangle = SystemInformation.WorkingArea
-        ' Leaves one pixel above the working area's bottom: Bottom 1040, Top 0, Height 200 gives
-        ' Top 839.
-        Me.Top = rect.Bottom - rect.Top - Me.Height - 1
+        ' Leaves one pixel above the working area's bottom: Bottom 1040, Height 200 gives Top 839.
+        Me.Top = rect.Bottom - Me.Height - 1
     End Sub
 
     Private Sub FensterSchließenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FensterSchließenToolStripMenuItem.Click

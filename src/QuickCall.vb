@@ -76,14 +76,14 @@ Public Class QuickCall
     Private Sub FensterRechtsDockenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FensterRechtsDockenToolStripMenuItem.Click
         Dim screensize As Drawing.Rectangle = SystemInformation.WorkingArea
         ' Example: working area 0 to 1920 and width 417 give Left 1503.
-        Me.Left = screensize.Right - screensize.Left - Me.Width
+        Me.Left = screensize.Right - Me.Width
     End Sub
 
     Private Sub FensterUntenAusrichtenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FensterUntenAusrichtenToolStripMenuItem.Click
         Dim screensize As Drawing.Rectangle = SystemInformation.WorkingArea
         ' Example: working area 0 to 1040 and height 160 give Top 879, one pixel above the bottom
         ' edge.
-        Me.Top = screensize.Bottom - screensize.Top - Me.Height - 1
+        Me.Top = screensize.Bottom - Me.Height - 1
     End Sub
 
 
@@ -98,7 +98,7 @@ Public Class QuickCall
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox1.TextChanged
-        If Funktionen.IsValidNumber(TextBox1.Text) And Label5.Text <> "" Then
+        If Funktionen.IsValidNumber(TextBox1.Text) And Label5.Text <> "" And Label5.Text <> "---" Then
             Button1.Enabled = True
         Else
             Button1.Enabled = False

@@ -53,6 +53,9 @@ Public Class DialTests
                q.Label5.Text = ""
                q.TextBox1.Text = "0316987654"
                Assert.False(q.Button1.Enabled)
+               q.Label5.Text = "---"
+               q.TextBox1.Text = "0316987655"
+               Assert.False(q.Button1.Enabled)
            End Sub)
     End Sub
 

@@ -1,5 +1,7 @@
 ' Jobs 2, 3, 14 and 17: connect and log in, reconnect, the welcome, the event log and log file, the keep-alive.
 Imports System.IO
+Imports System.Net.Sockets
+Imports System.Reflection
 
 Public Class SessionTests
 
@@ -30,24 +32,32 @@ Public Class SessionTests
                m.CheckOnlineState.Enabled = True
                Try
                    NeuVerbinden()
+                   ' The lost connection lost the login: the startup commands go out again.
+                   Assert.Equal("LOGIN|4711", Gesendet())
                Finally
                    m.CheckOnlineState.Enabled = False
                    m.UserLoggedIn = angemeldet
                End Try
                Sende()
                Assert.True(m.clientonline)
+               Dim client = DirectCast(GetType(CTIclient2.main).GetField("client", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m), TcpClient)
+               Assert.True(client.Connected)
            End Sub)
     End Sub
 
     <Fact>
     Public Sub UserRightsSetNameAndRightsAndGreet()
         Ui(Sub()
+               ' Closed by its X, the pop-up is transparent until the next one shows.
+               F.Info.showinfo("", False)
+               Ausloesen(F.Info.Label2, "OnClick")
                Sende("GETUSERRIGHTS|4711|Anna|Berger|4711|200|")
                Assert.Equal("Anna", F.main.MeinVorname)
                Assert.Equal("Berger", F.main.MeinNachname)
                Assert.Equal("|4711||200|", F.main.MeineRechte)
                Assert.True(F.Info.Visible)
                Assert.Contains("Herzlich willkommen Anna Berger!", F.Info.Label3.Text)
+               Assert.Equal(1.0, F.Info.Opacity)
            End Sub)
     End Sub
 
@@ -64,7 +74,7 @@ Public Class SessionTests
     <Fact>
     Public Sub AllEventsShowsEachLineAndLogFileAppendsIt()
         Ui(Sub()
-               Dim logdatei As String = Format(Now.Year, "") & Format(Now.Month, "") & Format(Now.Day, "") & ".log"
+               Dim logdatei As String = Path.GetDirectoryName(Application.ExecutablePath) + "\" + Now.ToString("yyyyMMdd") & ".log"
                File.Delete(logdatei)
                F.main.SeeAllEvents = True
                F.main.LogFile = True
