@@ -86,6 +86,7 @@ Public Class SessionTests
                End Try
                Assert.Contains(F.Debug.ListBox1.Items.Cast(Of String)(), Function(z) z.EndsWith(" (from server) GETACTIVEPROFILE|4711|Ereignis"))
                Assert.Contains("GETACTIVEPROFILE|4711|Ereignis", File.ReadAllText(logdatei))
+               File.Delete(logdatei)
                F.Debug.Hide()
            End Sub)
     End Sub
