@@ -62,7 +62,6 @@ Public Class main
                 End
             End If
         End If
-        Dim netversion As String = System.Runtime.InteropServices.RuntimeEnvironment.GetSystemVersion
 
         If Command().Trim.Length > 0 Then
             Dim parameters As Array
@@ -123,7 +122,7 @@ Public Class main
         NotifyIcon2.Text = "Verbindung zum Server unterbrochen!"
 
     End Sub
-    Private Delegate Sub DAddItem(ByVal s As String)
+    Private Delegate Sub DGotMessage(ByVal s As String)
 
 
     Private Sub GotMessage(ByVal s As String)
@@ -175,58 +174,58 @@ Public Class main
         End If
 
         If decodeditem.Contains("GETUSERRIGHTS|" & MyUserID) AndAlso UBound(Split(decodeditem, "|")) >= 3 Then
-            Dim contactresults As Array
+            Dim rightsresults As Array
             Dim i As Integer = 0
 
-            contactresults = Split(decodeditem, "|")
+            rightsresults = Split(decodeditem, "|")
             MeineRechte = ""
-            MeinVorname = contactresults(2)
-            MeinNachname = contactresults(3)
+            MeinVorname = rightsresults(2)
+            MeinNachname = rightsresults(3)
 
             ReleaseNotes.Label13.Text = MeinVorname & " " & MeinNachname
 
-            For i = 4 To UBound(contactresults) - 1
-                MeineRechte += "|" & contactresults(i) & "|"
+            For i = 4 To UBound(rightsresults) - 1
+                MeineRechte += "|" & rightsresults(i) & "|"
             Next
             Info.showinfo("jallerel CTI Client:" & vbCrLf & vbCrLf & "Herzlich willkommen " & MeinVorname & " " & MeinNachname & "!" & vbCrLf & "Sie wurden erfolgreich angemeldet.", True)
         End If
 
         If decodeditem.Contains("INCOMINGCALL") AndAlso UBound(Split(decodeditem, "|")) >= 6 Then
-            Dim contactresults As Array
+            Dim callresults As Array
             Dim n As Integer = 0
-            contactresults = Split(decodeditem, "|")
+            callresults = Split(decodeditem, "|")
             For n = 0 To KontakteHidden.ListView1.Items.Count - 1
-                If KontakteHidden.ListView1.Items(n).SubItems(1).Text = contactresults(3) Then
-                    contactresults(2) = KontakteHidden.ListView1.Items(n).Text
+                If KontakteHidden.ListView1.Items(n).SubItems(1).Text = callresults(3) Then
+                    callresults(2) = KontakteHidden.ListView1.Items(n).Text
                     Exit For
                 End If
 
             Next
-            If contactresults(2) = contactresults(3) Then
-                contactresults(2) = ""
+            If callresults(2) = callresults(3) Then
+                callresults(2) = ""
             Else
-                contactresults(2) = "(" & contactresults(2) & ")"
+                callresults(2) = "(" & callresults(2) & ")"
             End If
 
-            If contactresults(3).trim = "" Then
-                contactresults(3) = "<RUFNUMMER UNTEDRÜCKT>"
+            If callresults(3).trim = "" Then
+                callresults(3) = "<RUFNUMMER UNTEDRÜCKT>"
             End If
 
-            If contactresults(6) = contactresults(4) Then
-                contactresults(6) = "jallerel"
+            If callresults(6) = callresults(4) Then
+                callresults(6) = "jallerel"
             End If
 
             If SeeAllCalls = True Then
-                If Val(contactresults(4)) = MyUserID Then
-                    contactresults(4) = MeinVorname & " " & MeinNachname
+                If Val(callresults(4)) = MyUserID Then
+                    callresults(4) = MeinVorname & " " & MeinNachname
                 End If
-                IncomingCall.showincomingcall(contactresults(3), contactresults(2), contactresults(4), "", contactresults(6), Now, True)
+                IncomingCall.showincomingcall(callresults(3), callresults(2), callresults(4), "", callresults(6), Now, True)
             Else
-                If MeineRechte.Contains("|" & contactresults(4) & "|") Or MeineRechte.Contains("|" & contactresults(5) & "|") Then
-                    If Val(contactresults(4)) = MyUserID Then
-                        contactresults(4) = MeinVorname & " " & MeinNachname
+                If MeineRechte.Contains("|" & callresults(4) & "|") Or MeineRechte.Contains("|" & callresults(5) & "|") Then
+                    If Val(callresults(4)) = MyUserID Then
+                        callresults(4) = MeinVorname & " " & MeinNachname
                     End If
-                    IncomingCall.showincomingcall(contactresults(3), contactresults(2), contactresults(4), "", contactresults(6), Now, True)
+                    IncomingCall.showincomingcall(callresults(3), callresults(2), callresults(4), "", callresults(6), Now, True)
                 End If
             End If
 
@@ -515,7 +514,7 @@ Public Class main
             Try
                 Dim zeile As String = streamr.ReadLine
                 If zeile Is Nothing Then Throw New IOException("Verbindung vom Server beendet")
-                Me.Invoke(New DAddItem(AddressOf GotMessage), zeile)
+                Me.Invoke(New DGotMessage(AddressOf GotMessage), zeile)
 
             Catch
                 clientonline = False
