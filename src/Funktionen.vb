@@ -247,7 +247,6 @@ Public Class Funktionen
         Dim lennr As Integer
         Dim nr As String
         Dim good As String
-        Dim returnval As String
 
         nr = nummer
         lennr = nr.Length
@@ -280,19 +279,17 @@ Public Class Funktionen
             nr = "+43" + nr
         End If
 
-        returnval = nr
-        Return returnval
+        Return nr
 
     End Function
 
     Public Function IsValidNumber(ByVal nummer As String) As Boolean
 
-        Dim nr As String = nummer
-        If nr.StartsWith("00") = False And nr.StartsWith("+") = False And nr.StartsWith("0") = False Then
+        If nummer.StartsWith("00") = False And nummer.StartsWith("+") = False And nummer.StartsWith("0") = False Then
             Return False
         End If
 
-        If nr.Length < 7 Then
+        If nummer.Length < 7 Then
             Return False
         End If
 
@@ -309,8 +306,6 @@ Public Class Funktionen
     Public Function versionupdate(ByVal downloadpfad1, ByVal downloadpfad2) As Boolean
 
         Dim sdownloadpfad As String
-        Dim lPath As String
-        Dim fname As String
 
         sdownloadpfad = Path.GetDirectoryName(Application.ExecutablePath)
 
@@ -329,15 +324,10 @@ Public Class Funktionen
 
         End Try
 
-        lPath = String.Empty
-        fname = String.Empty
-
         Try
             Dim webClient As New System.Net.WebClient
-            lPath = downloadpfad1
-            fname = lPath.Substring(lPath.LastIndexOf("/") + 1)
             If Not File.Exists(sdownloadpfad + "\CTINEW.exe") Then
-                webClient.DownloadFile(lPath, sdownloadpfad + "\CTINEW.exe")
+                webClient.DownloadFile(downloadpfad1, sdownloadpfad + "\CTINEW.exe")
             End If
         Catch
 
@@ -351,10 +341,8 @@ Public Class Funktionen
 
         Try
             Dim webClient As New System.Net.WebClient
-            lPath = downloadpfad2
-            fname = lPath.Substring(lPath.LastIndexOf("/") + 1)
             If Not File.Exists(sdownloadpfad + "\CTIUPDATE.exe") Then
-                webClient.DownloadFile(lPath, sdownloadpfad + "\CTIUPDATE.exe")
+                webClient.DownloadFile(downloadpfad2, sdownloadpfad + "\CTIUPDATE.exe")
             End If
         Catch
 
@@ -473,9 +461,6 @@ Public Class Funktionen
         Dim filename As String
         Dim sdownloadpfad As String
         Dim filenbr As Integer
-        Dim inhalt As String
-        Dim i
-        Dim ptest As Object
 
         sdownloadpfad = Path.GetDirectoryName(Application.ExecutablePath)
 
@@ -492,21 +477,13 @@ Public Class Funktionen
 
     Public Function Color2String(ByVal farbe) As String
 
-        Dim return_val As String
-
-        return_val = farbe.ToArgb()
-
-        Return return_val
+        Return farbe.ToArgb()
 
     End Function
 
     Public Function String2Color(ByVal farbe) As System.Drawing.Color
 
-        Dim return_val As System.Drawing.Color
-
-        return_val = Color.FromArgb(farbe)
-
-        Return return_val
+        Return Color.FromArgb(farbe)
 
     End Function
 
