@@ -76,9 +76,9 @@ Public Class Kontakte
         ' Column 1 is the Telefonnummer column. With nothing selected, Item(0) throws and the
         ' Catch makes the double-click do nothing, as in vermittlung.
         Try
-            Dim wah As String = ListView1.SelectedItems.Item(0).SubItems(1).Text
-            If Funktionen.IsValidNumber(wah) = True Then
-                Anruf.startquickcall(main.MyStandardDevice, wah)
+            Dim nummer As String = ListView1.SelectedItems.Item(0).SubItems(1).Text
+            If Funktionen.IsValidNumber(nummer) = True Then
+                Anruf.startquickcall(main.MyStandardDevice, nummer)
             End If
         Catch
         End Try

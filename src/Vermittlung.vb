@@ -44,7 +44,7 @@ Public Class vermittlung
         Dim i3 As Integer
 
         Dim status As String = ""
-        Dim gesamtvorhanden As Integer = 0
+        Dim nichterreichbar As Integer = 0
 
         ' Each record is ten "|"-separated fields. A group is read only when at least one more
         ' element follows it: 21 elements (two records plus a trailing separator) give i3 = 0 and
@@ -73,7 +73,7 @@ Public Class vermittlung
             ' values are coloured and counted as not reachable.
             If status = "ABWESEND" Or status = "BESPRECHUNG" Then
                 ListView1.Items(i2).ForeColor = Color.DarkRed
-                gesamtvorhanden = gesamtvorhanden + 1
+                nichterreichbar = nichterreichbar + 1
             End If
 
             i2 = i2 + 1
@@ -94,7 +94,7 @@ Public Class vermittlung
 
         ' Label4 shows rows listed and Label6 the not-reachable subset of them.
         Label4.Text = i2
-        Label6.Text = gesamtvorhanden
+        Label6.Text = nichterreichbar
         TextBox1.Focus()
     End Sub
 
@@ -147,7 +147,7 @@ Public Class vermittlung
         Me.Hide()
     End Sub
 
-    Private Sub TextInputB2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
             suche()
         End If
@@ -171,7 +171,7 @@ Public Class vermittlung
         Dim i3 As Integer
 
         Dim status As String = ""
-        Dim gesamtvorhanden As Integer = 0
+        Dim nichterreichbar As Integer = 0
 
         For i3 = 0 To UBound(Splitter) - 10 Step 10
 
@@ -197,7 +197,7 @@ Public Class vermittlung
 
                 If status = "ABWESEND" Or status = "BESPRECHUNG" Then
                     ListView1.Items(i2).ForeColor = Color.DarkRed
-                    gesamtvorhanden = gesamtvorhanden + 1
+                    nichterreichbar = nichterreichbar + 1
                 End If
 
                 i2 = i2 + 1
@@ -216,7 +216,7 @@ Public Class vermittlung
         ListView1.Columns(9).Width = -2
 
         Label4.Text = i2
-        Label6.Text = gesamtvorhanden
+        Label6.Text = nichterreichbar
         TextBox1.Focus()
     End Sub
 
@@ -229,11 +229,11 @@ Public Class vermittlung
             Try
                 ' Index 3 is the Mobilnummer column. With nothing selected, Item(0) throws and the
                 ' Catch makes the double-click do nothing.
-                Dim wah As String = ListView1.SelectedItems.Item(0).SubItems(3).Text
+                Dim nummer As String = ListView1.SelectedItems.Item(0).SubItems(3).Text
 
                 ' Numbers that fail the check are ignored without a message.
-                If Funktionen.IsValidNumber(wah) = True Then
-                    Anruf.startquickcall(main.MyStandardDevice, wah)
+                If Funktionen.IsValidNumber(nummer) = True Then
+                    Anruf.startquickcall(main.MyStandardDevice, nummer)
                 End If
 
             Catch
@@ -242,10 +242,10 @@ Public Class vermittlung
             ' Quick Call + Anrufmanager
 
             Try
-                Dim wah As String = ListView1.SelectedItems.Item(0).SubItems(3).Text
+                Dim nummer As String = ListView1.SelectedItems.Item(0).SubItems(3).Text
                 ' In this mode the number is handed over unchecked for the user to edit in
                 ' QuickCall.
-                QuickCall.TextBox1.Text = wah
+                QuickCall.TextBox1.Text = nummer
                 QuickCall.Show()
                 ' Set after Show so QuickCall stays above this list.
                 QuickCall.TopMost = True
