@@ -120,9 +120,8 @@ Public Class Anruf
         Me.TopMost = True
 
         ' Start Call
-        Dim text = "QUICKCALL|" & main.MyUserID & "|" & vonnummer & "|" & zunummer
         ' Pipe-separated message: command, user ID, calling number, called number.
-        main.send(text)
+        main.send("QUICKCALL|" & main.MyUserID & "|" & vonnummer & "|" & zunummer)
     End Sub
 
     Private Sub Gespraechsdauer_Tick(sender As Object, e As EventArgs) Handles Gespraechsdauer.Tick
