@@ -1,4 +1,4 @@
-' Jobs 4, 5 and 6: contacts, the call list and the incoming call pop-up.
+' Contacts, the call list and the incoming call pop-up.
 Public Class CallWindowTests
     Private Const Kontakte As String = "GETCONTACT|4711|+43316987654|Gruber Maria|+436641234567|Steiner Paul|"
 

@@ -1,4 +1,4 @@
-' Jobs 7, 8, 10, 11 and 15: dialling, profiles, the hot keys, the switchboard, the floating windows.
+' Dialling, profiles, the hot keys, the switchboard, the floating windows.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection

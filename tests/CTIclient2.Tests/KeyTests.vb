@@ -1,4 +1,4 @@
-' Job 1: the key check. No valid key is ever made; only rejected keys are tried.
+' The key check. No valid key is ever made; only rejected keys are tried.
 Public Class KeyTests
 
     <Fact>

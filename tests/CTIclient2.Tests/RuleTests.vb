@@ -1,4 +1,4 @@
-' The rules the jobs rest on: the line encoding, number handling and the duration format.
+' The line encoding, number handling and the duration format.
 Public Class RuleTests
 
     <Fact>

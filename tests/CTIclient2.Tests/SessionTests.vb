@@ -1,4 +1,4 @@
-' Jobs 2, 3, 14 and 17: connect and log in, reconnect, the welcome, the event log and log file, the keep-alive.
+' Connect and log in, reconnect, the welcome, the event log and log file, the keep-alive.
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Reflection

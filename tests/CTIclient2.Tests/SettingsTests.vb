@@ -1,4 +1,4 @@
-' Job 9: the settings window and its round trip through GETCONFIG and SETCONFIG.
+' The settings window and its round trip through GETCONFIG and SETCONFIG.
 Public Class SettingsTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' Jobs 12 and 13: the about window and the update check.
+' The about window and the update check.
 Public Class UpdateTests
 
     <Fact>
